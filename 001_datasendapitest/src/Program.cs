@@ -19,6 +19,7 @@ namespace datasend_api_test
             // DTR and RTS stay low because handshaking is None, so neither control line is raised
             // while the port is used.
             mSerialPort.RtsEnable = false;
+            mSerialPort.Open();
 
             datasend_api.send_api mSendApi = new datasend_api.send_api(mSerialPort);
 

@@ -83,5 +83,10 @@ namespace datasend_api
             }
             return 0;
         }
+
+        public int datasend(uint AddressH, uint AddressL, byte[] data)
+        {
+            return datasend(AddressH.ToString("X"), AddressL.ToString("X"), Array.ConvertAll(data, b => (char)b));
+        }
     }
 }
