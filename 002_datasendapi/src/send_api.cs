@@ -79,7 +79,7 @@ namespace datasend_api
             }
             catch (Exception e)
             {
-
+                return -1;
             }
             return 0;
         }

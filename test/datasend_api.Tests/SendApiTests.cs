@@ -35,12 +35,12 @@ namespace datasend_api.Tests
         }
 
         [Fact]
-        public void NothingIsWrittenForNonHexAddressOrPortNotOpen()
+        public void NothingIsWrittenForNonHexAddressAndPortNotOpenFails()
         {
             using (SerialLine line = new SerialLine())
             using (SerialPort port = new SerialPort(line.Port))
             {
-                Assert.Equal(0, new send_api(port).datasend("0013A200", "40712840", "AB".ToCharArray()));
+                Assert.Equal(-1, new send_api(port).datasend("0013A200", "40712840", "AB".ToCharArray()));
                 port.Open();
                 Assert.Throws<FormatException>(() => new send_api(port).datasend("0013A200", "4071284G", "AB".ToCharArray()));
 
