@@ -26,6 +26,7 @@ Public Partial Class Form1
 
         Try
 
+            If port IsNot Nothing Then port.Close()
             port = New SerialPort(strPortName, 9600)
 
             port.Parity = Parity.None
@@ -36,7 +37,7 @@ Public Partial Class Form1
             port.Open()
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
 
