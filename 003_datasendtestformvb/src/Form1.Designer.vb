@@ -20,7 +20,7 @@ Partial Class Form1
 #Region " initialize label source "
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.button1 = New System.Windows.Forms.Button()
+        Me.btnAbout = New System.Windows.Forms.Button()
         Me.lblL = New System.Windows.Forms.Label()
         Me.lblH = New System.Windows.Forms.Label()
         Me.txtL = New System.Windows.Forms.TextBox()
@@ -32,14 +32,14 @@ Partial Class Form1
         Me.btnOpen = New System.Windows.Forms.Button()
         Me.SuspendLayout()
         ' 
-        ' button1
+        ' btnAbout
         ' 
-        Me.button1.Location = New System.Drawing.Point(199, 114)
-        Me.button1.Name = "button1"
-        Me.button1.Size = New System.Drawing.Size(75, 23)
-        Me.button1.TabIndex = 19
-        Me.button1.Text = "About"
-        Me.button1.UseVisualStyleBackColor = True
+        Me.btnAbout.Location = New System.Drawing.Point(199, 114)
+        Me.btnAbout.Name = "btnAbout"
+        Me.btnAbout.Size = New System.Drawing.Size(75, 23)
+        Me.btnAbout.TabIndex = 19
+        Me.btnAbout.Text = "About"
+        Me.btnAbout.UseVisualStyleBackColor = True
         ' 
         ' lblL
         ' 
@@ -123,7 +123,7 @@ Partial Class Form1
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0F, 12.0F)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(284, 153)
-        Me.Controls.Add(Me.button1)
+        Me.Controls.Add(Me.btnAbout)
         Me.Controls.Add(Me.lblL)
         Me.Controls.Add(Me.lblH)
         Me.Controls.Add(Me.txtL)
@@ -141,7 +141,7 @@ Partial Class Form1
     End Sub
 #End Region
 
-    Private WithEvents button1 As System.Windows.Forms.Button
+    Private WithEvents btnAbout As System.Windows.Forms.Button
     Private WithEvents lblL As System.Windows.Forms.Label
     Private WithEvents lblH As System.Windows.Forms.Label
     Private WithEvents txtL As System.Windows.Forms.TextBox

@@ -75,7 +75,7 @@ Public Partial Class Form1
 
     End Sub
 
-    Private Sub button1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles button1.Click
+    Private Sub btnAbout_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnAbout.Click
         Dim aboutForm As New AboutBox1()
         aboutForm.Show()
     End Sub

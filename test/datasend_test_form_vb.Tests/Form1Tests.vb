@@ -30,7 +30,7 @@ Public Class Form1Tests
     Public Sub AboutShowsTheVersion()
         Using form As New Form1()
             form.Show()
-            Click(form, "button1")
+            Click(form, "btnAbout")
             Dim about As AboutBox1 = Application.OpenForms.OfType(Of AboutBox1)().Single()
 
             Assert.Equal("Version " & GetType(Form1).Assembly.GetName().Version.ToString(), about.Controls("lblVersion").Text)
