@@ -56,7 +56,7 @@ Public Partial Class Form1
 #End Region
 
     Private Sub btnSend_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSend.Click
-        Dim arData As [Char]()
+        Dim arData As Char()
         Dim strData As String
         Dim strAddrH As String
         Dim strAddrL As String
