@@ -77,7 +77,7 @@ namespace datasend_api
             {
                 prt_t.Write(temp, 0, 18 + data.Length);
             }
-            catch (Exception e)
+            catch (Exception)
             {
                 return -1;
             }
