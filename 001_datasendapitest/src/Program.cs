@@ -23,8 +23,8 @@ namespace datasend_api_test
 
             datasend_api.send_api mSendApi = new datasend_api.send_api(mSerialPort);
 
-            // The two hex values are the fixed target address and parameter; the two-byte array is
-            // the whole payload.
+            // The two hex values are the high and low halves of the fixed target address; the
+            // two-byte array is the whole payload.
             mSendApi.datasend(0x13A200, 0x40712840, new byte[] { 0x23, 0x46 });
         }
     }
